@@ -21,6 +21,7 @@ Public Class Form1
     Private Sub me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         TextBox1.Text = String.Empty
+        Me.Text = SoftwareInfo.TitoloCompleto
 
         ' The animation sleeps between characters, so it runs on its own thread to keep the form
         ' responsive.
@@ -28,7 +29,6 @@ Public Class Form1
         trd.Start()
 
         Me.Icon = My.Resources.Ico
-        Me.Text = SoftwareInfo.TitoloCompleto
 
         EvolveThemeControl1.Sizable = False
 
@@ -247,7 +247,7 @@ Public Class Form1
     Sub Scrivi2(ByVal text As String)
         If TextBox1.InvokeRequired Then
             Dim d As New SetTextCallback(AddressOf Scrivi2)
-            Me.Invoke(d, New Object() {text})
+            TextBox1.Invoke(d, New Object() {text})
         Else
             ' Unlike Scrivi, no newline is added, so the title animation builds up one character
             ' at a time.
