@@ -9,6 +9,7 @@ Public Class Form1
 
     Public Sub StartAnimaTesto()
         AnimaTesto(Me.Text, 80)
+        TextBox1.Invoke(New MethodInvoker(AddressOf LoadTip))
     End Sub
 
     Public Sub AnimaTesto(ByVal Testo As String, ByVal Delay As Integer)
@@ -79,7 +80,7 @@ Public Class Form1
     Private Sub LoadTip()
         Try
             If My.Computer.Network.IsAvailable Then
-                TipsOfTheDay.ReadAll("")
+                TipsOfTheDay.ReadAll(My.Settings.TipsUrl)
                 TextBox1.Text &= vbNewLine & "Tip of the day: " & vbNewLine & vbNewLine & TipsOfTheDay.GetTip()
             End If
         Catch ex As Exception

@@ -10,8 +10,14 @@ Module Globali
     Public N As Long
     Public IsAbort As Boolean
     Public IsRunning As Boolean
-    Public Use_Parallel As Boolean = True
     Public Timer As New Stopwatch()
+
+    ' Set Use_Parallel to False in MultiThreadingTest.exe.config to run the single-thread test.
+    Public ReadOnly Property Use_Parallel As Boolean
+        Get
+            Return My.Settings.Use_Parallel
+        End Get
+    End Property
 
     Public Function Test_Completato() As String
         Return vbNewLine & "Test Completato in " & Timer.ElapsedMilliseconds & " ms" & vbNewLine & My.Computer.Clock.LocalTime

@@ -26,6 +26,24 @@ Namespace My
                 Me("Record") = value
             End Set
         End Property
+
+        ' False runs the cycles one after another on a single thread.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
+        Public ReadOnly Property Use_Parallel() As Boolean
+            Get
+                Return CType(Me("Use_Parallel"), Boolean)
+            End Get
+        End Property
+
+        ' The tips of the day: a text file, one tip a line.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8000/tips.txt")>  _
+        Public ReadOnly Property TipsUrl() As String
+            Get
+                Return CType(Me("TipsUrl"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
