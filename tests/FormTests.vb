@@ -175,4 +175,58 @@ Public Class FormTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TipOfTheDayStandsUnderTheTitle()
+        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Probe.Start()
+        Dim Address = "http://127.0.0.1:" & CType(Probe.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        Probe.Stop()
+        Using Server As New Net.HttpListener()
+            Server.Prefixes.Add(Address)
+            Server.Start()
+            ' Serves every request: the windows of earlier tests may ask too, once the setting changes.
+            Dim Serve As AsyncCallback = Nothing
+            Serve = Sub(Request)
+                        Try
+                            Dim Context = Server.EndGetContext(Request)
+                            Server.BeginGetContext(Serve, Nothing)
+                            Dim Tips = Text.Encoding.UTF8.GetBytes("First tip" & vbLf & "Second tip" & vbLf)
+                            Context.Response.OutputStream.Write(Tips, 0, Tips.Length)
+                            Context.Response.Close()
+                        Catch ex As Exception
+                            ' The test has ended and closed the listener.
+                        End Try
+                    End Sub
+            Server.BeginGetContext(Serve, Nothing)
+            Try
+                Settings("TipsUrl") = Address & "tips.txt"
+                OnUi(Sub()
+                         Dim Window = Open()
+                         WaitFor(Function() Window.TextBox1.Text.Contains("Tip of the day:"))
+                         Assert.Matches(Text.RegularExpressions.Regex.Escape(SoftwareInfo.TitoloCompleto) & "\s+Tip of the day:\s+(First|Second) tip", Window.TextBox1.Text)
+                     End Sub)
+            Finally
+                Settings.Reload()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SingleThreadRunLogsCyclesInOrder()
+        Try
+            Settings("Use_Parallel") = False
+            OnUi(Sub()
+                     Dim Window = Open()
+                     Run(Window, 100000, 4)
+                     Dim Log = Window.TextBox1.Text
+                     Dim Positions = {"Ciclo 1 ", "Ciclo 2 ", "Ciclo 3 ", "Ciclo 4 ", "Test Completato in "}.Select(Function(Line) Log.IndexOf(Line)).ToArray()
+                     Assert.True(Positions(0) >= 0)
+                     Assert.Equal(Positions.OrderBy(Function(Position) Position), Positions)
+                     Assert.Contains("Modalità: Singolo thread", Globali.TestInfo())
+                 End Sub)
+        Finally
+            Settings.Reload()
+        End Try
+    End Sub
+
 End Class
