@@ -157,10 +157,14 @@ Public Class Form1
 
     End Sub
     Sub Lavoro()
-        Thread.SpinWait(CInt(Iterazioni))
-        N += 1
+        ' SpinWait takes an Integer, so a count above Integer.MaxValue is spun in parts.
+        For Fatti As Long = 0 To Iterazioni - 1 Step Integer.MaxValue
+            Thread.SpinWait(CInt(Math.Min(Iterazioni - Fatti, Integer.MaxValue)))
+        Next
+        ' Pool threads run cycles at once, so the count is raised atomically and its own value kept.
+        Dim Ciclo As Long = Interlocked.Increment(N)
         ' The stopwatch is not reset per cycle, so this is the total time since the test started.
-        Me.Scrivi("Ciclo " & N.ToString & " Completato in " & Timer.ElapsedMilliseconds & " ms")
+        Me.Scrivi("Ciclo " & Ciclo.ToString & " Completato in " & Timer.ElapsedMilliseconds & " ms")
 
     End Sub
 

@@ -37,7 +37,7 @@ Public Class FormTests
     End Sub
 
     Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
-        Dim Deadline = Date.Now.AddSeconds(60)
+        Dim Deadline = Date.Now.AddSeconds(300)
         Do Until Condition()
             Assert.True(Date.Now < Deadline, "timed out")
             Application.DoEvents()
@@ -62,7 +62,7 @@ Public Class FormTests
         Return Window
     End Function
 
-    Private Shared Sub Run(ByVal Window As Form1, ByVal Calcoli As Integer, ByVal Cicli As Integer)
+    Private Shared Sub Run(ByVal Window As Form1, ByVal Calcoli As Long, ByVal Cicli As Integer)
         Window.NumericUpDown1.Value = Calcoli
         Window.NumericUpDown2.Value = Cicli
         Window.EvolveButton1.PerformClick()
@@ -90,6 +90,11 @@ Public Class FormTests
                  For Ciclo = 1 To 3
                      Assert.Contains("Ciclo " & Ciclo & " Completato in ", Window.TextBox1.Text)
                  Next
+                 Assert.Contains("Test Completato in ", Window.TextBox1.Text)
+
+                 ' More calcoli than an Integer holds: the control allows them.
+                 Run(Window, Integer.MaxValue + 1L, 1)
+                 Assert.Contains("Ciclo 1 Completato in ", Window.TextBox1.Text)
                  Assert.Contains("Test Completato in ", Window.TextBox1.Text)
              End Sub)
     End Sub
