@@ -34,7 +34,7 @@ Public Class EvolveThemeControl
         MyBase.OnPaint(e)
         Using Band As New SolidBrush(Color.FromArgb(34, 34, 34)), Testo As New SolidBrush(ForeColor)
             e.Graphics.FillRectangle(Band, 0, 0, Width, BandHeight)
-            e.Graphics.DrawString(If(FindForm() Is Nothing, Text, FindForm().Text), Font, Testo, 8, 8)
+            e.Graphics.DrawString(If(FindForm()?.Text, Text), Font, Testo, 8, 8)
         End Using
         e.Graphics.DrawRectangle(Pens.DimGray, 0, 0, Width - 1, Height - 1)
     End Sub
