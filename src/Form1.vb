@@ -38,8 +38,7 @@ Public Class Form1
         NumericUpDown1.Maximum = 9223372036854775806D
         NumericUpDown1.Minimum = 1
         NumericUpDown1.Value = Iterazioni
-        ' The top value is Long.MaxValue - 1, so CLng(Max) + 1 in Parallel_For1 still fits in a
-        ' Long.
+        ' The top value is Long.MaxValue - 1, so Max + 1 in Parallel_For1 still fits in a Long.
         NumericUpDown2.Maximum = 9223372036854775806D
         NumericUpDown2.Minimum = 1
         NumericUpDown2.Value = Max
@@ -104,7 +103,7 @@ Public Class Form1
     Private Sub Label3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.DoubleClick
         ' Long.MaxValue is the "no record" marker, so double-clicking the label clears the saved
         ' best time.
-        WriteRecord(CLng(Long.MaxValue))
+        WriteRecord(Long.MaxValue)
     End Sub
 
     Private Sub me_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -145,7 +144,7 @@ Public Class Form1
                     Else
                         Me.Scrivi("Primo record salvato!")
                     End If
-                    WriteRecord(CLng(Timer.ElapsedMilliseconds))
+                    WriteRecord(Timer.ElapsedMilliseconds)
                 Else
                     Me.Scrivi("Non hai battuto il tuo miglior tempo per " & vbNewLine & Math.Abs(Timer.ElapsedMilliseconds - My.Settings.Record) & " ms")
                 End If
@@ -175,11 +174,11 @@ Public Class Form1
             ' Parallel.For excludes its upper bound, so Max + 1 runs cycles 1 to Max. Once IsAbort
             ' is set, the remaining iterations return without working, so a stop takes effect
             ' quickly.
-            System.Threading.Tasks.Parallel.For(1, CLng(Max) + 1, Sub(i)
-                                                                      If IsAbort = False Then
-                                                                          Lavoro()
-                                                                      End If
-                                                                  End Sub)
+            System.Threading.Tasks.Parallel.For(1, Max + 1, Sub(i)
+                                                                If IsAbort = False Then
+                                                                    Lavoro()
+                                                                End If
+                                                            End Sub)
             Timer.Stop()
 
             If Not IsAbort Then
@@ -193,8 +192,7 @@ Public Class Form1
             Me.Testo("Start Test")
             IsRunning = False
         Catch ex As Exception
-            Dim errorMessage As String = ex.Message
-            MsgBox("Si è verificato un errore durante il test: " & errorMessage)
+            MsgBox("Si è verificato un errore durante il test: " & ex.Message)
             End
         End Try
     End Sub
@@ -204,7 +202,7 @@ Public Class Form1
         Try
             Timer.Start()
 
-            For i As Numerics.BigInteger = 1 To Max Step 1
+            For i As Numerics.BigInteger = 1 To Max
                 Lavoro()
                 ' The flag is checked after each cycle, so a stop waits for the current spin to
                 ' finish.
@@ -222,8 +220,7 @@ Public Class Form1
             Me.Testo("Start Test")
             IsRunning = False
         Catch ex As Exception
-            Dim errorMessage = ex.Message
-            MsgBox("Si è verificato un errore durante il test: " & errorMessage)
+            MsgBox("Si è verificato un errore durante il test: " & ex.Message)
             End
         End Try
     End Sub
@@ -320,8 +317,7 @@ Public Class Form1
 
     Private Sub Label4_Click(sender As System.Object, e As EventArgs) Handles Label4.Click
 
-        Dim myLink As String = "https://project.example/"
-        Process.Start(myLink)
+        Process.Start("https://project.example/")
 
     End Sub
 End Class
