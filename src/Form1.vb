@@ -13,8 +13,8 @@ Public Class Form1
     End Sub
 
     Public Sub AnimaTesto(ByVal Testo As String, ByVal Delay As Integer)
-        For Each Stringa As Char In Testo
-            Scrivi2(Stringa.ToString)
+        For Each Carattere As Char In Testo
+            ScriviCarattere(Carattere.ToString)
             System.Threading.Thread.Sleep(Delay)
         Next
     End Sub
@@ -38,7 +38,7 @@ Public Class Form1
         NumericUpDown1.Maximum = 9223372036854775806D
         NumericUpDown1.Minimum = 1
         NumericUpDown1.Value = Iterazioni
-        ' The top value is Long.MaxValue - 1, so Max + 1 in Parallel_For1 still fits in a Long.
+        ' The top value is Long.MaxValue - 1, so Max + 1 in ParallelTest still fits in a Long.
         NumericUpDown2.Maximum = 9223372036854775806D
         NumericUpDown2.Minimum = 1
         NumericUpDown2.Value = Max
@@ -68,7 +68,7 @@ Public Class Form1
         Timer.Reset()
 
         If Use_Parallel = True Then
-            Dim trd As New System.Threading.Thread(AddressOf Parallel_For1)
+            Dim trd As New System.Threading.Thread(AddressOf ParallelTest)
             trd.Start()
         Else
             Dim trd As New System.Threading.Thread(AddressOf SingleThreadedTest)
@@ -167,7 +167,7 @@ Public Class Form1
 
     End Sub
 
-    Sub Parallel_For1()
+    Sub ParallelTest()
         Try
 
             Timer.Start()
@@ -246,9 +246,9 @@ Public Class Form1
         End If
     End Sub
 
-    Sub Scrivi2(ByVal text As String)
+    Sub ScriviCarattere(ByVal text As String)
         If TextBox1.InvokeRequired Then
-            Dim d As New SetTextCallback(AddressOf Scrivi2)
+            Dim d As New SetTextCallback(AddressOf ScriviCarattere)
             TextBox1.Invoke(d, New Object() {text})
         Else
             ' Unlike Scrivi, no newline is added, so the title animation builds up one character
